@@ -62,14 +62,14 @@ Public Class Bootloader
             Timer_chkJM60.Enabled = True 'Se activa el timer 
         End If
         subClearProgress()
-        chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton ERASE Enabled
+        chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton ERASE Enabled
         bErase_Enabled = True
         bBlankCheck_Enabled = False
-        chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton Program Enabled
+        chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton Program Enabled
         bProgram_Enabled = True
-        chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton verify Enabled
+        chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton verify Enabled
         bVerify_Enabled = True
-        chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton checksum Enabled
+        chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton checksum Enabled
         bChecksum_Enabled = True
         subOpenLastFiles()
         bHelp = True
@@ -108,11 +108,11 @@ Public Class Bootloader
     End Sub
 
     Private Sub subJM60Connected()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
 
     Private Sub subJM60Disconnected()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\redicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -127,10 +127,10 @@ Public Class Bootloader
         subProcesaArchivo()
 
         If fnProgramar(&H81) Then
-            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\ok.jpg")
+            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/ok.jpg")
             subAddStatus(tab + "Done" + enter) 'Listo
         Else
-            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\error.jpg")
+            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/error.jpg")
             subAddStatus(tab + "Error" + enter) 'Listo
         End If
     End Sub
@@ -382,11 +382,11 @@ Public Class Bootloader
         Dim errorOpenFile As Boolean
 
         If Not bInExecute Then
-            picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
-            picBlankSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
-            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
-            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
-            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
+            picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
+            picBlankSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
+            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
+            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
+            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
         End If
     End Sub
 
@@ -395,7 +395,7 @@ Public Class Bootloader
             rtextboxStatus.Text = ""
             subAddStatus("The JM60 is not Connected or is Not in a Bootloader Mode.")
         Else
-            picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
+            picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
             subDisabledButtons()
             subClearProgressErase()
             subAddStatus("Erasing ... ")
@@ -405,10 +405,10 @@ Public Class Bootloader
 
             If fnEraseMemory() Then
                 subAddStatus(tab + "Done" + enter) 'Listo
-                picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\ok.jpg")
+                picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/ok.jpg")
             Else
                 subAddStatus(tab + "Error while Erasing" + enter) 'Listo
-                picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\error.jpg")
+                picEraseSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/error.jpg")
             End If
             subEnabledButtons()
         End If
@@ -426,7 +426,7 @@ Public Class Bootloader
             ' Set before streaming so fnProgramar advances the program bar; cleared when the step
             ' ends.
             bProgram_Enabled1 = True
-            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
+            picProgramSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
             subDisabledButtons()
             If boolFileGood Then
                 subClearProgressProgram()
@@ -451,7 +451,7 @@ Public Class Bootloader
             subAddStatus("The JM60 is not Connected or is Not in a Bootloader Mode.")
         Else
             bVerify_Enabled1 = True
-            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
+            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
             subDisabledButtons()
             If boolFileGood Then 'Verifica que el archivo exista
                 subClearProgressVerify()
@@ -476,12 +476,12 @@ Public Class Bootloader
         subProcesaArchivo()
 
         If (fnProgramar(&H87)) Then
-            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\ok.jpg")
+            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/ok.jpg")
             subAddStatus(tab + "Done" + enter) 'Listo
         Else
             ' Stops the blink so the current LED doesn't keep flashing after a failed verify.
             Timer_blinkProgressBar.Enabled = False
-            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\error.jpg")
+            picVerifySt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/error.jpg")
             subAddStatus(tab + "Error" + enter) 'Listo
         End If
     End Sub
@@ -518,40 +518,40 @@ Public Class Bootloader
 
     Private Sub chkBtnErase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBtnErase.Click
         If Not bErase_Enabled Then
-            chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton ERASE Enabled
+            chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton ERASE Enabled
             bErase_Enabled = True
         Else
-            chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Select.bmp") 'Boton ERASE Disabled
+            chkBtnErase.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Select.bmp") 'Boton ERASE Disabled
             bErase_Enabled = False
         End If
     End Sub
 
     Private Sub chkBtnBlank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBtnBlank.Click
         If Not bBlankCheck_Enabled Then
-            chkBtnBlank.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton BlankCheck Enabled
+            chkBtnBlank.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton BlankCheck Enabled
             bBlankCheck_Enabled = True
         Else
-            chkBtnBlank.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Select.bmp") 'Boton BlankCheck Disabled
+            chkBtnBlank.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Select.bmp") 'Boton BlankCheck Disabled
             bBlankCheck_Enabled = False
         End If
     End Sub
 
     Private Sub chkBtnProgram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBtnProgram.Click
         If Not bProgram_Enabled Then
-            chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton Program Enabled
+            chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton Program Enabled
             bProgram_Enabled = True
         Else
-            chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Select.bmp") 'Boton Program Disabled
+            chkBtnProgram.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Select.bmp") 'Boton Program Disabled
             bProgram_Enabled = False
         End If
     End Sub
 
     Private Sub chkBtnVerify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBtnVerify.Click
         If Not bVerify_Enabled Then
-            chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton Verify Enabled
+            chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton Verify Enabled
             bVerify_Enabled = True
         Else
-            chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Select.bmp") 'Boton Verify Disabled
+            chkBtnVerify.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Select.bmp") 'Boton Verify Disabled
             bVerify_Enabled = False
         End If
     End Sub
@@ -1230,7 +1230,7 @@ Public Class Bootloader
             subAddStatus("The JM60 is not Connected or is Not in a Bootloader Mode.")
         Else
             bChecksum_Enabled1 = True
-            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\gray.bmp")
+            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/gray.bmp")
             subDisabledButtons()
             If boolFileGood Then
                 subClearProgressChecksum()
@@ -1255,10 +1255,10 @@ Public Class Bootloader
                         ' Only the low 16 bits of the file sum are compared. Example: a file sum
                         ' of &H12345 must match &H2345.
                         If ((iOpenFileChecksum And &HFFFF) = iChecksumMcu) Then
-                            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\ok.jpg")
+                            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/ok.jpg")
                             subAddStatus(tab + "Done" + enter) 'Listo
                         Else
-                            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\error.jpg")
+                            picChecksumSt.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/error.jpg")
                             subAddStatus(tab + "error" + enter) 'Listo
                         End If
                     End If
@@ -1363,10 +1363,10 @@ Public Class Bootloader
 
     Private Sub chkButtonChksum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkButtonChksum.Click
         If Not bChecksum_Enabled Then
-            chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Selected.bmp") 'Boton Checksum Enabled
+            chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Selected.bmp") 'Boton Checksum Enabled
             bChecksum_Enabled = True
         Else
-            chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\arrow_Select.bmp") 'Boton Checksum Disabled
+            chkButtonChksum.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/arrow_Select.bmp") 'Boton Checksum Disabled
             bChecksum_Enabled = False
         End If
     End Sub
@@ -1393,10 +1393,10 @@ Public Class Bootloader
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If bHelp Then
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpf.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpf.bmp")
             bHelp = False
         Else
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpt1.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpt1.bmp")
             bHelp = True
         End If
     End Sub

@@ -4,12 +4,12 @@ Public Class Form1
 
 
     Private Sub subJM60Connected()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
 
     Private Sub subJM60Disconnected()
 
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\redicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 
 
@@ -92,10 +92,10 @@ Public Class Form1
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
 
         If bHelp = True Then
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpf.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpf.bmp")
             bHelp = False
         Else
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpt1.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpt1.bmp")
             bHelp = True
         End If
 

@@ -287,10 +287,10 @@ Public Class accelerometer
 
 
     Private Sub subJM60Disconnected()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\redicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
     Private Sub subJM60Connected()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
     Private Sub subConfigure()
 
@@ -366,10 +366,10 @@ Public Class accelerometer
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If bHelp Then
 
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpf.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpf.bmp")
             bHelp = False
         Else
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpt1.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpt1.bmp")
             bHelp = True
         End If
     End Sub

@@ -29,13 +29,13 @@ Public Class bridges
     Private Sub subJM60Connected()
 
         ' This runs on every liveness tick, so the image file is reloaded once a second.
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
 
     End Sub
 
     Private Sub subJM60Disconnected()
 
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\redicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
 
     End Sub
 
@@ -634,10 +634,10 @@ Public Class bridges
         If bHelp = True Then
             ' Image.FromFile throws if the file is missing from the pictures folder under the
             ' application directory.
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpf.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpf.bmp")
             bHelp = False
         Else
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpt1.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpt1.bmp")
             bHelp = True
         End If
     End Sub

@@ -20,9 +20,9 @@ Public Class controles
                 If value = True Then
                     ' Image.FromFile throws if this bitmap is missing under the application
                     ' folder.
-                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenled.bmp")
+                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenled.bmp")
                 Else
-                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\blackled1.bmp")
+                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/blackled1.bmp")
                 End If
             End Set
         End Property
@@ -42,9 +42,9 @@ Public Class controles
                 ' with status False.
                 If value = 1 Then statusv = True
                 If value = 1 Then
-                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenled.bmp")
+                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenled.bmp")
                 Else
-                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\blackled1.bmp")
+                    Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/blackled1.bmp")
                 End If
             End Set
         End Property
@@ -56,7 +56,7 @@ Public Class controles
             status = False
             Me.FlatAppearance.BorderSize = 0
             Me.FlatStyle = FlatStyle.Popup
-            Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\blackled1.bmp")
+            Me.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/blackled1.bmp")
         End Sub
     End Class
     Public Class checkb

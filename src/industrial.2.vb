@@ -17,13 +17,13 @@ Partial Public Class industrial
         If Not bAdcChOn(index) Then
             bAdcChOn(index) = True
             byADCChannels(index) = 1
-            btnSelectCh(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcchannelon.bmp")
+            btnSelectCh(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcchannelon.bmp")
             btnSelectCh(index).Image = Nothing
             btnSelectCh(index).BackgroundImage = Nothing
         Else
             byADCChannels(index) = 0
             bAdcChOn(index) = False
-            btnSelectCh(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcchanneloff.bmp")
+            btnSelectCh(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcchanneloff.bmp")
         End If
         Call subConfigADC()
     End Sub
@@ -36,11 +36,11 @@ Partial Public Class industrial
             If Not bLedOn(index) Then
                 bLedOn(index) = True
                 aLed(index) = 1
-                btnLed(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greeledon.bmp")
+                btnLed(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greeledon.bmp")
             Else
                 aLed(index) = 0
                 bLedOn(index) = False
-                btnLed(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\greenledoff.bmp")
+                btnLed(index).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenledoff.bmp")
             End If
             ' The flag is raised only after aLed holds the new state.
             bSetLEDs = True
@@ -114,7 +114,7 @@ Partial Public Class industrial
             ' Start needs at least one channel. Start and Stop swap their enabled state so only
             ' one is usable at a time.
             If iADCChannels > 0 Then
-                btnADCStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcstartoff.bmp")
+                btnADCStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcstartoff.bmp")
                 bADCStop = True
                 bADCConfig = True
                 bADCStart = True
@@ -135,7 +135,7 @@ Partial Public Class industrial
             btnADCStart.Enabled = True
             bADC_started = False
             bgADC_started = False
-            btnADCStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcstopoff.bmp")
+            btnADCStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcstopoff.bmp")
             bADCStop = True
         End If
     End Sub
@@ -145,11 +145,11 @@ Partial Public Class industrial
     End Sub
 
     Private Sub btnADCStart_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnADCStart.MouseDown
-        btnADCStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcstarton.bmp")
+        btnADCStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcstarton.bmp")
     End Sub
 
     Private Sub btnADCStop_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnADCStop.MouseDown
-        btnADCStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\adcstopon.bmp")
+        btnADCStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/adcstopon.bmp")
     End Sub
 
     Private Sub ComboBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseMove

@@ -150,7 +150,7 @@ Partial Public Class industrial
         End If
         ' The request is sent on the next poll. Start and stop are toggled so that only one of
         ' them is clickable at a time.
-        btnBuzzerStart.Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\buzzerstartoff.bmp")
+        btnBuzzerStart.Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/buzzerstartoff.bmp")
         bSetBuzzerStart = True
         btbBuzzerStop.Enabled = True
         btnBuzzerStart.Enabled = False
@@ -161,7 +161,7 @@ Partial Public Class industrial
             MsgBox("Please be sure that JM60 EVB has the Data Acquisition Frimware and be connected to PC trough MiniUSB Cable")
             Exit Sub
         End If
-        btbBuzzerStop.Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\buzzerstopoff.bmp")
+        btbBuzzerStop.Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/buzzerstopoff.bmp")
         bSetBuzzerStop = True
         btbBuzzerStop.Enabled = False
         btnBuzzerStart.Enabled = True
@@ -252,11 +252,11 @@ Partial Public Class industrial
                     ' Extracts bit i as 0 or 1. For example, 5 marks buttons 1 and 3 as pressed.
                     lRetV = (lPoleo And 2 ^ i) / 2 ^ i
                     If lRetV = 1 Then
-                        btnPB(i).Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\pbon.bmp")
+                        btnPB(i).Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/pbon.bmp")
                         bPB(i) = True
                     Else
                         bPB(i) = False
-                        btnPB(i).Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\pboff.bmp")
+                        btnPB(i).Image = System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/pboff.bmp")
                     End If
 
                 Next

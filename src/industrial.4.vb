@@ -216,10 +216,10 @@ Partial Public Class industrial
         subEscalaYV()
     End Sub
     Private Sub btnBuzzerStart_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnBuzzerStart.MouseDown
-        btnBuzzerStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\buzzerstarton.bmp")
+        btnBuzzerStart.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/buzzerstarton.bmp")
     End Sub
     Private Sub btbBuzzerStop_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btbBuzzerStop.MouseDown
-        btbBuzzerStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\buzzerstopon.bmp")
+        btbBuzzerStop.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/buzzerstopon.bmp")
     End Sub
 
     Private Sub comboTrigger_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles comboTrigger.MouseMove
@@ -282,7 +282,7 @@ Partial Public Class industrial
                 bRecording = True
                 ContMuestras = 0
                 bGrabaE = True
-                cuadriculaClear()
+                plot_channels.cuadriculaClear()
                 indicecont = 0
                 dtSartCapture = Now
 
@@ -444,31 +444,31 @@ Partial Public Class industrial
         ' example, a base of 25 s gives 5 s at xpan 5, 2.5 s at 10, 1 s at 25 and 0.5 s at 50.
         Select Case HScrollBar1.Value
             Case 0
-                xpan = 1
+                plot_channels.xpan = 1
                 If ComboBox2.SelectedIndex = 0 Then txtTimeDiv.Text = "Time / Div = 25s"
                 If ComboBox2.SelectedIndex = 1 Then txtTimeDiv.Text = "Time / Div = 2.5s"
                 If ComboBox2.SelectedIndex = 2 Then txtTimeDiv.Text = "Time / Div = 250ms"
                 If ComboBox2.SelectedIndex = 3 Then txtTimeDiv.Text = "Time / Div = 25ms"
             Case 1
-                xpan = 5
+                plot_channels.xpan = 5
                 If ComboBox2.SelectedIndex = 0 Then txtTimeDiv.Text = "Time / Div = 5s"
                 If ComboBox2.SelectedIndex = 1 Then txtTimeDiv.Text = "Time / Div = 500ms"
                 If ComboBox2.SelectedIndex = 2 Then txtTimeDiv.Text = "Time / Div = 50ms"
                 If ComboBox2.SelectedIndex = 3 Then txtTimeDiv.Text = "Time / Div = 5ms"
             Case 2
-                xpan = 10
+                plot_channels.xpan = 10
                 If ComboBox2.SelectedIndex = 0 Then txtTimeDiv.Text = "Time / Div = 2.5s"
                 If ComboBox2.SelectedIndex = 1 Then txtTimeDiv.Text = "Time / Div = 250ms"
                 If ComboBox2.SelectedIndex = 2 Then txtTimeDiv.Text = "Time / Div = 25ms"
                 If ComboBox2.SelectedIndex = 3 Then txtTimeDiv.Text = "Time / Div = 2.5ms"
             Case 3
-                xpan = 25
+                plot_channels.xpan = 25
                 If ComboBox2.SelectedIndex = 0 Then txtTimeDiv.Text = "Time / Div = 1s"
                 If ComboBox2.SelectedIndex = 1 Then txtTimeDiv.Text = "Time / Div = 100ms"
                 If ComboBox2.SelectedIndex = 2 Then txtTimeDiv.Text = "Time / Div = 10ms"
                 If ComboBox2.SelectedIndex = 3 Then txtTimeDiv.Text = "Time / Div = 1ms"
             Case 4
-                xpan = 50
+                plot_channels.xpan = 50
                 If ComboBox2.SelectedIndex = 0 Then txtTimeDiv.Text = "Time / Div = .5s"
                 If ComboBox2.SelectedIndex = 1 Then txtTimeDiv.Text = "Time / Div = 50ms"
                 If ComboBox2.SelectedIndex = 2 Then txtTimeDiv.Text = "Time / Div = 5ms"
@@ -498,10 +498,10 @@ Partial Public Class industrial
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If bHelp = True Then
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpf.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpf.bmp")
             bHelp = False
         Else
-            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\helpt1.bmp")
+            Button13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/helpt1.bmp")
             bHelp = True
         End If
     End Sub
@@ -659,7 +659,7 @@ Partial Public Class industrial
     ' When is discovered that there is not a connected JM60 datalogger the icon of disconnection is drawn
     Private Sub subJM60Disconnected()
 
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\pictures\botones\redicon.jpg")
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 
 End Class

@@ -23,7 +23,7 @@ Partial Public Class industrial
     ''' </summary>
     Private Sub subJM60Connected()
         'Connected Green USB button
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & (("\pictures\botones\greenicon.jpg")))
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & (("/pictures/botones/greenicon.jpg")))
     End Sub
 
     Private Sub picUSB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picUSB.Click
