@@ -23,84 +23,84 @@ Partial Public Class industrial
             ' numbers.
             iafreqSeconds(0) = 0.01
             saTxtTimeDiv(0) = "Time / Div = " & Str(1 / iafreqSeconds(0) * 25) & "s"
-            saSampleRate(0) = Str(1 / iafreqSeconds(0)) & " Hz"
+            saSampleRate(0) = Str(iafreqSeconds(0)) & " Hz"
 
             iaIndiceCorte(1) = 0
             iafreqSeconds(1) = 0.02
             saTxtTimeDiv(1) = "Time / Div = " & Str(1 / iafreqSeconds(1) * 25) & "s"
-            saSampleRate(1) = Str(1 / iafreqSeconds(1)) & " Hz"
+            saSampleRate(1) = Str(iafreqSeconds(1)) & " Hz"
 
             iaIndiceCorte(2) = 0
             iafreqSeconds(2) = 0.05
             saTxtTimeDiv(2) = "Time / Div = " & Str(1 / iafreqSeconds(2) * 25) & "s"
-            saSampleRate(2) = Str(1 / iafreqSeconds(2)) & " Hz"
+            saSampleRate(2) = Str(iafreqSeconds(2)) & " Hz"
 
             iaIndiceCorte(3) = 0
             iafreqSeconds(3) = 0.1
             saTxtTimeDiv(3) = "Time / Div = " & Str(1 / iafreqSeconds(3) * 25) & "s"
-            saSampleRate(3) = Str(1 / iafreqSeconds(3)) & " Hz"
+            saSampleRate(3) = Str(iafreqSeconds(3)) & " Hz"
 
             iaIndiceCorte(4) = 0
             iafreqSeconds(4) = 0.2
             saTxtTimeDiv(4) = "Time / Div = " & Str(1 / iafreqSeconds(4) * 25) & "s"
-            saSampleRate(4) = Str(1 / iafreqSeconds(4)) & " Hz"
+            saSampleRate(4) = Str(iafreqSeconds(4)) & " Hz"
 
             iaIndiceCorte(5) = 0
             iafreqSeconds(5) = 0.5
             saTxtTimeDiv(5) = "Time / Div = " & Str(1 / iafreqSeconds(5) * 25) & "s"
-            saSampleRate(5) = Str(1 / iafreqSeconds(5)) & " Hz"
+            saSampleRate(5) = Str(iafreqSeconds(5)) & " Hz"
 
             iaIndiceCorte(6) = 0
             iafreqSeconds(6) = 1
             saTxtTimeDiv(6) = "Time / Div = " & Str(1 / iafreqSeconds(6) * 25) & "s"
-            saSampleRate(6) = Str(1 / iafreqSeconds(6)) & " Hz"
+            saSampleRate(6) = Str(iafreqSeconds(6)) & " Hz"
 
             iaIndiceCorte(7) = 0
             iafreqSeconds(7) = 2
             saTxtTimeDiv(7) = "Time / Div = " & Str(1 / iafreqSeconds(7) * 25) & "s"
-            saSampleRate(7) = Str(1 / iafreqSeconds(7)) & " Hz"
+            saSampleRate(7) = Str(iafreqSeconds(7)) & " Hz"
 
             iaIndiceCorte(8) = 0
             iafreqSeconds(8) = 5
             saTxtTimeDiv(8) = "Time / Div = " & Str(1 / iafreqSeconds(8) * 25) & "s"
-            saSampleRate(8) = Str(1 / iafreqSeconds(8)) & " Hz"
+            saSampleRate(8) = Str(iafreqSeconds(8)) & " Hz"
 
             iaIndiceCorte(9) = 1
             iafreqSeconds(9) = 10
             saTxtTimeDiv(9) = "Time / Div = " & Str(1 / iafreqSeconds(9) * 25) & "s"
-            saSampleRate(9) = Str(1 / iafreqSeconds(9)) & " Hz"
+            saSampleRate(9) = Str(iafreqSeconds(9)) & " Hz"
 
             iaIndiceCorte(10) = 2
             iafreqSeconds(10) = 20
             saTxtTimeDiv(10) = "Time / Div = " & Str(1 / iafreqSeconds(10) * 25) & "s"
-            saSampleRate(10) = Str(1 / iafreqSeconds(10)) & " Hz"
+            saSampleRate(10) = Str(iafreqSeconds(10)) & " Hz"
 
             iaIndiceCorte(11) = 5
             iafreqSeconds(11) = 50
             saTxtTimeDiv(11) = "Time / Div = " & Str(1 / iafreqSeconds(11) * 25 * 1000) & "ms"
-            saSampleRate(11) = Str(1 / iafreqSeconds(11)) & " Hz"
+            saSampleRate(11) = Str(iafreqSeconds(11)) & " Hz"
 
             iaIndiceCorte(12) = 10
             iafreqSeconds(12) = 100
             saTxtTimeDiv(12) = "Time / Div = " & Str(1 / iafreqSeconds(12) * 25 * 1000) & "ms"
-            saSampleRate(12) = Str(1 / iafreqSeconds(12)) & " Hz"
+            saSampleRate(12) = Str(iafreqSeconds(12)) & " Hz"
 
             iaIndiceCorte(13) = 20
             iafreqSeconds(13) = 200
             saTxtTimeDiv(13) = "Time / Div = " & Str(1 / iafreqSeconds(13) * 25 * 1000) & "ms"
-            saSampleRate(13) = Str(1 / iafreqSeconds(13)) & " Hz"
+            saSampleRate(13) = Str(iafreqSeconds(13)) & " Hz"
 
             iaIndiceCorte(14) = 50
             iafreqSeconds(14) = 500
             saTxtTimeDiv(14) = "Time / Div = " & Str(1 / iafreqSeconds(14) * 25 * 1000) & "ms"
-            saSampleRate(14) = Str(1 / iafreqSeconds(14)) & " Hz"
+            saSampleRate(14) = Str(iafreqSeconds(14)) & " Hz"
 
             ' From index 9 up, the batch index is a tenth of iafreqSeconds. Here 100 gives 101
             ' samples per redraw, while indices 0..8 redraw after every sample.
             iaIndiceCorte(15) = 100
             iafreqSeconds(15) = 1000
             saTxtTimeDiv(15) = "Time / Div = " & Str(1 / iafreqSeconds(15) * 25 * 1000) & "ms"
-            saSampleRate(15) = Str(1 / iafreqSeconds(15)) & " Hz"
+            saSampleRate(15) = Str(iafreqSeconds(15)) & " Hz"
 
             ' aByte(4) holds the selected rate index, and all the tables above are read back with
             ' it.
@@ -138,7 +138,8 @@ Partial Public Class industrial
         End If
         If bEndSof = True Then
             Timer_poleo.Enabled = False
-
+            ' A stop raised while the acquisition loop ran is sent before the form closes.
+            If bADCStop Then subADC_Stop()
             Me.Close()
         End If
     End Sub

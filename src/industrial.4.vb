@@ -342,7 +342,7 @@ Partial Public Class industrial
     Private Sub txtDelay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDelay.KeyPress
         If e.KeyChar = Chr(13) Then
             aByte(6) = Val(txtDelay.Text)
-            If entra Then
+            If entrar Then
                 bADCStop = True
                 bADCConfig = True
             End If
@@ -392,7 +392,7 @@ Partial Public Class industrial
             ' percentage.
             aByte(5) = 2
             aByte(8) = Val(txtTriggerlevel.Text)
-            If entra Then
+            If entrar Then
                 bADCStop = True
                 bADCConfig = True
             End If
