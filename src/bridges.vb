@@ -195,7 +195,7 @@ Public Class bridges
         ' bRetVal is only refreshed when the tab caption matches one of the three buses.
         If bRetVal = True Then
             txtRx.SelectionColor = Color.Green
-            txtRx.SelectedText = txtRx.Text & "RX: "
+            txtRx.Text = txtRx.Text & "RX: "
             ' Only indices 1 to 31 of the received block are shown. Index 0 is not printed.
             For i = 1 To 31
                 If bModeHex = True Then
