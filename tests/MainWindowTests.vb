@@ -57,4 +57,15 @@ Public Class MainWindowTests
                    Assert.Equal("Controls quick Help is Disable. Click to Enable", Ui.TipOver(main.Button13, main.txtHelp))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub HiddenButton3WritesTheHeaderToExcel()
+        Ui.Run(Sub()
+                   Ui.Board(Nothing)
+                   Dim main As Form1 = Ui.MainWindow()
+                   Ui.Raise(main.Button3, "Click", EventArgs.Empty)
+                   Assert.Equal({"JM60 Datalogger Application", vbTab & "Sample Rate: ", vbTab & vbTab & "Start Capture Time:", "End Capture Time:", vbTab & vbTab & "Total Capture time: 00:00:00", vbTab & vbTab & vbTab & "Samples Number: "},
+                                Ui.Printed().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+               End Sub)
+    End Sub
 End Class

@@ -1,0 +1,70 @@
+Public Class SnifferTests
+
+    ''' <summary>
+    ''' Writes c:\eltevel.txt (under Mono, c:/eltevel.txt below the working folder): edges every
+    ''' 1000 ticks, from 1000 to 10000, and opens Sniffer from the main window's hidden Button1.
+    ''' </summary>
+    Private Shared Function Open() As Sniffer
+        Dim folder As String = IO.Path.Combine(Environment.CurrentDirectory, "c:")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllLines(IO.Path.Combine(folder, "eltevel.txt"), Enumerable.Range(1, 10).Select(Function(i) (i Mod 2) & vbTab & (i * 20000)))
+        Ui.Board(Nothing)
+        Dim main As Form1 = Ui.MainWindow()
+        Ui.Raise(main.Button1, "Click", EventArgs.Empty)
+        Dim screen As Sniffer = Ui.Screen(Of Sniffer)()
+        Ui.Click(screen.Button2)
+        Return screen
+    End Function
+
+    ''' <summary>Drags the mouse across GroupBox1 at this height, between these fractions of its width.</summary>
+    Private Shared Sub Drag(ByVal screen As Sniffer, ByVal y As Integer, ByVal fromX As Double, ByVal toX As Double, ByVal release As Boolean)
+        Dim width As Integer = Ui.Do(Function() screen.GroupBox1.Width)
+        Dim at = Function(x As Double) New MouseEventArgs(MouseButtons.Left, 1, CInt(x * width), y, 0)
+        Ui.Raise(screen.GroupBox1, "MouseMove", at(fromX))
+        Ui.Raise(screen.GroupBox1, "MouseDown", at(fromX))
+        Ui.Raise(screen.GroupBox1, "MouseMove", at(toX))
+        If release Then Ui.Raise(screen.GroupBox1, "MouseUp", at(toX))
+    End Sub
+
+    ''' <summary>Counts the pixels of this colour that the box shows on the screen.</summary>
+    Private Shared Function Pixels(ByVal box As Control, ByVal colour As Color) As Integer
+        Return Ui.Do(Function()
+                         Dim area As Rectangle = box.RectangleToScreen(box.ClientRectangle)
+                         Using shot As New Bitmap(area.Width, area.Height)
+                             Using g As Graphics = Graphics.FromImage(shot)
+                                 g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+                             End Using
+                             Return Enumerable.Range(0, area.Width * area.Height).Count(Function(p) shot.GetPixel(p Mod area.Width, p \ area.Width).ToArgb() = colour.ToArgb())
+                         End Using
+                     End Function)
+    End Function
+
+    <Fact>
+    Public Sub LoadsTheLevelsAndDrawsThem()
+        Ui.Run(Sub()
+                   Dim screen As Sniffer = Open()
+                   Assert.True(Pixels(screen.GroupBox1, Color.Green) > 100)
+                   ' The smallest gap, 1000 ticks, as a rate.
+                   Assert.Equal("1000", Ui.Do(Function() screen.Label1.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DragInTheTopBandZoomsIntoTheLowerBox()
+        Ui.Run(Sub()
+                   Dim screen As Sniffer = Open()
+                   Assert.Equal(0, Pixels(screen.GroupBox2, Color.GreenYellow))
+                   Drag(screen, 30, 0.25, 0.55, True)
+                   Assert.True(Pixels(screen.GroupBox2, Color.GreenYellow) > 100)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DragInTheBottomBandMeasuresBetweenEdges()
+        Ui.Run(Sub()
+                   Dim screen As Sniffer = Open()
+                   Drag(screen, 200, 0.55, 0.25, False)
+                   Assert.Equal({"3ms", "True"}, Ui.Do(Function() {screen.lbltime.Text, screen.lbltime.Visible.ToString()}))
+               End Sub)
+    End Sub
+End Class
