@@ -118,9 +118,13 @@ Module Ui
                     End Function)
     End Function
 
-    ''' <summary>The open screen of this kind.</summary>
+    ''' <summary>The open screen of this kind, moved to the top left corner where it is all in view.</summary>
     Function Screen(Of T As Form)() As T
-        Return [Do](Function() Application.OpenForms.OfType(Of T)().Single())
+        Return [Do](Function()
+                        Dim found As T = Application.OpenForms.OfType(Of T)().Single()
+                        found.Location = Point.Empty
+                        Return found
+                    End Function)
     End Function
 
     ''' <summary>A private field of a form, such as the button arrays it builds at load.</summary>
