@@ -22,11 +22,7 @@ Public Class BootloaderTests
     ''' <summary>Opens Bootloader from the main window, with these files in the recent list.</summary>
     Private Shared Function Open(ByVal firmware As String, ParamArray ByVal recent() As String) As Bootloader
         IO.File.WriteAllLines(IO.Path.Combine(JM60GUIs.My.Application.Info.DirectoryPath, "Lof10.txt"), recent)
-        Ui.Board(firmware)
-        Dim main As Form1 = Ui.MainWindow()
-        If firmware IsNot Nothing Then Assert.True(Ui.WaitFor(Function() bootloader_working))
-        Ui.Click(main.btnErase)
-        Return Ui.Screen(Of Bootloader)()
+        Return Ui.OpenScreen(Of Bootloader)(firmware, Function(main) main.btnErase)
     End Function
 
     Private Shared Sub SelectRecent(ByVal screen As Bootloader, ByVal path As String)

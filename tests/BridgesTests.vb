@@ -1,11 +1,7 @@
 Public Class BridgesTests
 
     Private Shared Function Open() As bridges
-        Ui.Board("bridges")
-        Dim main As Form1 = Ui.MainWindow()
-        Assert.True(Ui.WaitFor(Function() bridge_working))
-        Ui.Click(main.Button4)
-        Dim screen As bridges = Ui.Screen(Of bridges)()
+        Dim screen As bridges = Ui.OpenScreen(Of bridges)("bridges", Function(main) main.Button4)
         ' The first tick of its open timer lets the settings through.
         Assert.True(Ui.WaitFor(Function() Not screen.Timer_openUSB.Enabled))
         Return screen

@@ -2,12 +2,9 @@ Public Class IndustrialTests
 
     ''' <summary>Opens Data acquisition from the main window and waits for its first poll of the board.</summary>
     Private Shared Function Open() As industrial
-        Ui.Board("datalogger")
-        Dim main As Form1 = Ui.MainWindow()
-        Assert.True(Ui.WaitFor(Function() datalogger_working))
-        Ui.Click(main.Button6)
+        Dim screen As industrial = Ui.OpenScreen(Of industrial)("datalogger", Function(main) main.Button6)
         Assert.True(Ui.WaitFor(Function() Ui.BoardLog().Contains("push buttons")))
-        Return Ui.Screen(Of industrial)()
+        Return screen
     End Function
 
     Private Shared Sub ClickButtons(ByVal screen As industrial, ByVal array As String, ParamArray ByVal indexes() As Integer)
@@ -26,19 +23,6 @@ Public Class IndustrialTests
         Return Ui.WaitFor(Function() Ui.BoardLog().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Last(Function(l) l.Contains("ADC config")).Contains(text))
     End Function
 
-    ''' <summary>Counts the pixels of this colour that the plot shows on the screen.</summary>
-    Private Shared Function PlotPixels(ByVal screen As industrial, ByVal colour As Color) As Integer
-        Return Ui.Do(Function()
-                         Dim area As Rectangle = screen.GroupBox4.RectangleToScreen(screen.GroupBox4.ClientRectangle)
-                         Using shot As New Bitmap(area.Width, area.Height)
-                             Using g As Graphics = Graphics.FromImage(shot)
-                                 g.CopyFromScreen(area.Location, Point.Empty, area.Size)
-                             End Using
-                             Return Enumerable.Range(0, area.Width * area.Height).Count(Function(p) shot.GetPixel(p Mod area.Width, p \ area.Width).ToArgb() = colour.ToArgb())
-                         End Using
-                     End Function)
-    End Function
-
     <Fact>
     Public Sub SelectedChannelsArePlottedUntilStop()
         Ui.Run(Sub()
@@ -47,8 +31,8 @@ Public Class IndustrialTests
                    Ui.Click(screen.btnADCStart)
                    Assert.True(Logged("ADC start"))
                    Assert.True(Configured("channels 8-13 0x00, channels 0-7 0x09"))
-                   Assert.True(Ui.WaitFor(Function() PlotPixels(screen, Color.Red) > 20 AndAlso PlotPixels(screen, Color.Blue) > 20))
-                   Assert.Equal(0, PlotPixels(screen, Color.Green))
+                   Assert.True(Ui.WaitFor(Function() Ui.Pixels(screen.GroupBox4, Color.Red) > 20 AndAlso Ui.Pixels(screen.GroupBox4, Color.Blue) > 20))
+                   Assert.Equal(0, Ui.Pixels(screen.GroupBox4, Color.Green))
                    Ui.Click(screen.btnADCStop)
                    Assert.True(Ui.WaitFor(Function() Ui.BoardLog().TrimEnd().EndsWith("ADC stop")))
                End Sub)

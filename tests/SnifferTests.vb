@@ -8,10 +8,7 @@ Public Class SnifferTests
         Dim folder As String = IO.Path.Combine(Environment.CurrentDirectory, "c:")
         IO.Directory.CreateDirectory(folder)
         IO.File.WriteAllLines(IO.Path.Combine(folder, "eltevel.txt"), Enumerable.Range(1, 10).Select(Function(i) (i Mod 2) & vbTab & (i * 20000)))
-        Ui.Board(Nothing)
-        Dim main As Form1 = Ui.MainWindow()
-        Ui.Raise(main.Button1, "Click", EventArgs.Empty)
-        Dim screen As Sniffer = Ui.Screen(Of Sniffer)()
+        Dim screen As Sniffer = Ui.OpenScreen(Of Sniffer)(Nothing, Function(main) main.Button1)
         Ui.Click(screen.Button2)
         Return screen
     End Function
@@ -26,24 +23,11 @@ Public Class SnifferTests
         If release Then Ui.Raise(screen.GroupBox1, "MouseUp", at(toX))
     End Sub
 
-    ''' <summary>Counts the pixels of this colour that the box shows on the screen.</summary>
-    Private Shared Function Pixels(ByVal box As Control, ByVal colour As Color) As Integer
-        Return Ui.Do(Function()
-                         Dim area As Rectangle = box.RectangleToScreen(box.ClientRectangle)
-                         Using shot As New Bitmap(area.Width, area.Height)
-                             Using g As Graphics = Graphics.FromImage(shot)
-                                 g.CopyFromScreen(area.Location, Point.Empty, area.Size)
-                             End Using
-                             Return Enumerable.Range(0, area.Width * area.Height).Count(Function(p) shot.GetPixel(p Mod area.Width, p \ area.Width).ToArgb() = colour.ToArgb())
-                         End Using
-                     End Function)
-    End Function
-
     <Fact>
     Public Sub LoadsTheLevelsAndDrawsThem()
         Ui.Run(Sub()
                    Dim screen As Sniffer = Open()
-                   Assert.True(Pixels(screen.GroupBox1, Color.Green) > 100)
+                   Assert.True(Ui.Pixels(screen.GroupBox1, Color.Green) > 100)
                    ' The smallest gap, 1000 ticks, as a rate.
                    Assert.Equal("1000", Ui.Do(Function() screen.Label1.Text))
                End Sub)
@@ -53,9 +37,9 @@ Public Class SnifferTests
     Public Sub DragInTheTopBandZoomsIntoTheLowerBox()
         Ui.Run(Sub()
                    Dim screen As Sniffer = Open()
-                   Assert.Equal(0, Pixels(screen.GroupBox2, Color.GreenYellow))
+                   Assert.Equal(0, Ui.Pixels(screen.GroupBox2, Color.GreenYellow))
                    Drag(screen, 30, 0.25, 0.55, True)
-                   Assert.True(Pixels(screen.GroupBox2, Color.GreenYellow) > 100)
+                   Assert.True(Ui.Pixels(screen.GroupBox2, Color.GreenYellow) > 100)
                End Sub)
     End Sub
 

@@ -118,12 +118,34 @@ Module Ui
                     End Function)
     End Function
 
+    ''' <summary>Starts the program with this board and, once the main window has found it, opens a screen with one of its buttons.</summary>
+    Function OpenScreen(Of T As Form)(ByVal firmware As String, ByVal button As Func(Of Form1, Button)) As T
+        Board(firmware)
+        Dim main As Form1 = MainWindow()
+        If firmware IsNot Nothing Then Assert.True(WaitFor(Function() bJM60_Working))
+        Raise(button(main), "Click", EventArgs.Empty)
+        Return Screen(Of T)()
+    End Function
+
     ''' <summary>The open screen of this kind, moved to the top left corner where it is all in view.</summary>
     Function Screen(Of T As Form)() As T
         Return [Do](Function()
                         Dim found As T = Application.OpenForms.OfType(Of T)().Single()
                         found.Location = Point.Empty
                         Return found
+                    End Function)
+    End Function
+
+    ''' <summary>Counts the pixels of this colour that the control shows on the screen.</summary>
+    Function Pixels(ByVal target As Control, ByVal colour As Color) As Integer
+        Return [Do](Function()
+                        Dim area As Rectangle = target.RectangleToScreen(target.ClientRectangle)
+                        Using shot As New Bitmap(area.Width, area.Height)
+                            Using g As Graphics = Graphics.FromImage(shot)
+                                g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+                            End Using
+                            Return Enumerable.Range(0, area.Width * area.Height).Count(Function(p) shot.GetPixel(p Mod area.Width, p \ area.Width).ToArgb() = colour.ToArgb())
+                        End Using
                     End Function)
     End Function
 
