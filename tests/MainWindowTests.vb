@@ -58,6 +58,22 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    <Theory>
+    <InlineData("bootloader", "btnErase", "Click to Close Bootloader")>
+    <InlineData("datalogger", "Button6", "Click to Close Data Acquisition")>
+    <InlineData("datalogger", "Button2", "Click to Close Accelerometer")>
+    <InlineData("bridges", "Button4", "Click to Close Bridges")>
+    Public Sub QuickHelpWorksOnEachScreen(ByVal firmware As String, ByVal button As String, ByVal closeTip As String)
+        Ui.Run(Sub()
+                   Dim screen As Form = Ui.OpenScreen(Of Form)(firmware, Function(main) CType(main.Controls(button), Button))
+                   Dim find = Function(name As String) Ui.Do(Function() screen.Controls(name))
+                   Dim tip As Label = CType(find("txtHelp"), Label)
+                   Assert.Equal(closeTip, Ui.TipOver(find("btnClose"), tip))
+                   Ui.Click(CType(find("Button13"), Button))
+                   Assert.Equal("Controls quick Help is Disable. Click to Enable", Ui.TipOver(find("Button13"), tip))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub HiddenButton3WritesTheHeaderToExcel()
         Ui.Run(Sub()

@@ -127,10 +127,10 @@ Module Ui
         Return Screen(Of T)()
     End Function
 
-    ''' <summary>The open screen of this kind, moved to the top left corner where it is all in view.</summary>
+    ''' <summary>The screen of this kind opened last, moved to the top left corner where it is all in view.</summary>
     Function Screen(Of T As Form)() As T
         Return [Do](Function()
-                        Dim found As T = Application.OpenForms.OfType(Of T)().Single()
+                        Dim found As T = Application.OpenForms.OfType(Of T)().Last()
                         found.Location = Point.Empty
                         Return found
                     End Function)
