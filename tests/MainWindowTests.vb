@@ -24,11 +24,8 @@ Public Class MainWindowTests
     <InlineData("bridges", "Button4", "bridges")>
     Public Sub EachMenuButtonOpensItsScreen(ByVal firmware As String, ByVal button As String, ByVal screen As String)
         Ui.Run(Sub()
-                   Ui.Board(firmware)
-                   Dim main As Form1 = Ui.MainWindow()
-                   Assert.True(Ui.WaitFor(Function() bJM60_Working))
-                   Ui.Click(Ui.Do(Function() CType(main.Controls(button), Button)))
-                   Assert.True(Ui.WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Name = screen)))
+                   Dim opened As Form = Ui.OpenScreen(Of Form)(firmware, Function(main) CType(main.Controls(button), Button))
+                   Assert.Equal(screen, Ui.Do(Function() opened.Name))
                End Sub)
     End Sub
 
