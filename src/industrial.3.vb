@@ -273,8 +273,10 @@ Partial Public Class industrial
     Private Sub industrial_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtHelp.Visible = False
         bHelp = True
-        ' The rate index is preset before inicializa. The SelectedIndex assignment below does not
-        ' run the rate-change block, because entrar is still False.
+        ' Each opening starts from the screen's defaults: all 0 but the rate index, preset before
+        ' inicializa. The SelectedIndex assignment below does not run the rate-change block,
+        ' because entrar is still False.
+        ReDim aByte(9)
         aByte(4) = 12
         inicializa()
         ComboBox2.SelectedIndex = 12

@@ -64,6 +64,25 @@ Public Class IndustrialTests
     End Sub
 
     <Fact>
+    Public Sub ReopenedScreenStartsTheBoardWithWhatItShows()
+        Ui.Run(Sub()
+                   Dim screen As industrial = Open()
+                   Ui.Do(Sub() screen.ComboBox1.SelectedIndex = 1)
+                   Ui.Do(Sub() screen.comboTrigger.SelectedIndex = 2)
+                   Ui.Do(Sub() screen.comboLevelSw.SelectedIndex = 1)
+                   Assert.True(Configured("precision 1 (10 bits), rate index 12, trigger mode 2, delay/channel 0, level switch 1"))
+                   Ui.Click(screen.btnClose)
+                   Assert.True(Ui.WaitFor(Function() screen.IsDisposed))
+                   Ui.Raise(Ui.Do(Function() Application.OpenForms.OfType(Of Form1)().Single()).Button6, "Click", EventArgs.Empty)
+                   screen = Ui.Screen(Of industrial)()
+                   ClickButtons(screen, "btnSelectCh", 0)
+                   Ui.Click(screen.btnADCStart)
+                   Assert.True(Logged("ADC start"))
+                   Assert.True(Configured("precision 0 (8 bits), rate index 12, trigger mode 0, delay/channel 0, level switch 0"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LedButtonsSwitchTheBoardsLeds()
         Ui.Run(Sub()
                    Dim screen As industrial = Open()

@@ -86,7 +86,6 @@ Module Ui
         bridge_working = False
         bWindowsBussy = False
         bgADC_started = False
-        Array.Clear(industrial_mod.aByte, 0, industrial_mod.aByte.Length)
         SyncLock logLock
             log = New IO.StringWriter()
             output = New IO.StringWriter()
