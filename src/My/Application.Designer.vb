@@ -12,6 +12,9 @@ Namespace My
             Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
         End Sub
 
+        ' Under Mono, the bordered AutoSize quick-help labels draw their text only with compatible text rendering.
+        Protected Shared Shadows ReadOnly Property UseCompatibleTextRendering As Boolean = True
+
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.JM60GUIs.Form1
