@@ -108,10 +108,12 @@ Public Class Bootloader
     End Sub
 
     Private Sub subJM60Connected()
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
 
     Private Sub subJM60Disconnected()
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 
@@ -757,6 +759,7 @@ Public Class Bootloader
     ''' </summary>
     Private Function fnProgramar(ByVal iComando As Integer) As Boolean
         Dim baData(7) As Byte
+        Dim baStatus(0) As Byte
         Dim bRead As Boolean
         Dim iLongAdd As UInt16
         Dim iLen As UInt16
@@ -861,19 +864,20 @@ Public Class Bootloader
                 rtextboxStatus.Text = strStatus & "0x" & Hex(iLongAdd)
 
                 If fnWinusb_ControlOut(iComando, iLongAdd, iTimeout, iLen, baData) Then
-                    ' Polls status with request &H8F. A reply of 1 acknowledges the line. 255 ends
-                    ' the whole run at once with False. Anything else waits and polls again, up to
-                    ' 20 polls. kkk resets only on acknowledgement, so the count carries across
-                    ' attempts and lines.
+                    ' Polls status with request &H8F into its own buffer, so baData still holds the
+                    ' line for a retry. A reply of 1 acknowledges the line. 255 ends the whole run
+                    ' at once with False. Anything else waits and polls again, up to 20 polls on
+                    ' each attempt.
+                    kkk = 0
                     While kkk < 20 And Not bReturn
                         Application.DoEvents()
-                        bRead = fnWinusb_ControlIn(kk, 0, 0, 1, baData)
+                        bRead = fnWinusb_ControlIn(kk, 0, 0, 1, baStatus)
                         If bDebugMode Then
                             ' Debug mode forces an acknowledgement so the flow runs without a
                             ' board.
-                            baData(0) = 1
+                            baStatus(0) = 1
                         End If
-                        If (bRead = True) And (baData(0) = 1) Then
+                        If (bRead = True) And (baStatus(0) = 1) Then
                             bReturn = True
                             kkk = 0
                         Else
@@ -881,7 +885,7 @@ Public Class Bootloader
                             bReturn = False
                         End If
 
-                        If (baData(0) = 255) Then
+                        If (baStatus(0) = 255) Then
                             bCont = False
                             Return bCont
                         End If
@@ -938,7 +942,7 @@ Public Class Bootloader
 
     ''' <summary>
     ''' Sends &amp;H83 with iModo as the value, then reads two bytes, high first, into iChecksumMcu.
-    ''' Example: &amp;H12, &amp;H34 gives 4660. The result reflects only whether the out transfer
+    ''' Example: &amp;H12, &amp;H34 gives 4660. The result is True only when both transfers
     ''' succeeded.
     ''' </summary>
     Private Function fnChecksum(ByVal iModo As Integer) As Boolean
@@ -949,7 +953,7 @@ Public Class Bootloader
         If (bRead) Then
             bRead = fnWinusb_ControlIn(&H83, 0, 0, 2, baData)
             iChecksumMcu = (baData(0) * 256) + baData(1)
-            Return True
+            Return bRead
         Else
             Return False
         End If
@@ -1008,6 +1012,7 @@ Public Class Bootloader
                 ' The end address goes as the value and the start as the index, with no data
                 ' stage.
                 If fnWinusb_ControlOut(kkCmd, CType(iDirFin, UInt16), CType(iDirActual, UInt16), 0, baData) Then
+                    kkk = 0
                     While kkk < 20 And Not bRead
                         Application.DoEvents()
                         bReadIn = fnWinusb_ControlIn(kk, 0, 0, 1, baData)
@@ -1289,8 +1294,10 @@ Public Class Bootloader
     End Sub
 
     Private Sub comboLastFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboLastfile.SelectedIndexChanged
+        If comboLastfile.SelectedIndex < 0 Then Exit Sub
         MyFileOpen.FileName = comboLastfile.Items(comboLastfile.SelectedIndex)
-        If (MyFileOpen.CheckFileExists And MyFileOpen.CheckPathExists) Then
+        boolFileGood = False
+        If IO.File.Exists(MyFileOpen.FileName) Then
             rtextboxStatus.Text = "File Selected: " + "[" + MyFileOpen.FileName + "]" + enter 'En caso que exista lo escribe
             comboLastfile.Text = MyFileOpen.FileName
             boolFileGood = True
@@ -1303,7 +1310,8 @@ Public Class Bootloader
 
     ''' <summary>
     ''' No interval is set, so the Timer default of 100 ms applies. On success this takes the
-    ''' bootloader role, clears datalogger_working, and switches to the 1 s alive check.
+    ''' bootloader role, clears datalogger_working and bridge_working, and switches to the 1 s
+    ''' alive check.
     ''' </summary>
     Private Sub Timer_openUSB_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_openUSB.Tick
         If (bootloader_working And bJM60_Working) Then
@@ -1316,6 +1324,7 @@ Public Class Bootloader
             If (bJM60_Working) Then
                 bootloader_working = True
                 datalogger_working = False
+                bridge_working = False
                 Timer_openUSB.Enabled = False
                 Timer_chkJM60.Enabled = True
                 subJM60Connected()
@@ -1373,9 +1382,9 @@ Public Class Bootloader
 
     Private Sub chkButtonChksum_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkButtonChksum.MouseMove
         If bChecksum_Enabled Then
-            subPut_Help_control(btnChecksum, "Remove Checksum to Execute List", e.X, e.Y)
+            subPut_Help_control(chkButtonChksum, "Remove Checksum to Execute List", e.X, e.Y)
         Else
-            subPut_Help_control(btnChecksum, "Add Checksum to Execute List", e.X, e.Y)
+            subPut_Help_control(chkButtonChksum, "Add Checksum to Execute List", e.X, e.Y)
         End If
     End Sub
 
