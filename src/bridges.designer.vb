@@ -237,7 +237,7 @@ Partial Class bridges
         'ComboBox4
         '
         Me.ComboBox4.FormattingEnabled = True
-        Me.ComboBox4.Items.AddRange(New Object() {"1200", "2400", "4800", "9600", "19200", "38400", "56600", "115200"})
+        Me.ComboBox4.Items.AddRange(New Object() {"1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200"})
         Me.ComboBox4.Location = New System.Drawing.Point(76, 30)
         Me.ComboBox4.Name = "ComboBox4"
         Me.ComboBox4.Size = New System.Drawing.Size(101, 21)

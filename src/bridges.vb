@@ -29,12 +29,14 @@ Public Class bridges
     Private Sub subJM60Connected()
 
         ' This runs on every liveness tick, so the image file is reloaded once a second.
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
 
     End Sub
 
     Private Sub subJM60Disconnected()
 
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
 
     End Sub
@@ -96,9 +98,9 @@ Public Class bridges
 
         If bModeHex = True Or bModeHex = False Then
             txtRx.SelectionColor = Color.Blue
-            ' txtTx.Text is consumed as a work buffer and restored from strInputTx at the end. A
-            ' trailing single character is never read.
-            While (Len(txtTx.Text) > 1)
+            ' txtTx.Text is consumed as a work buffer and restored from strInputTx at the end. In
+            ' hex mode a trailing single character is never read.
+            While (Len(txtTx.Text) > If(bModeHex, 1, 0))
 
                 If bModeHex = True Then
 
@@ -122,7 +124,9 @@ Public Class bridges
                 End If
                 cont = cont + 1
 
-                If cont >= 32 Then
+                ' A full frame goes out here only while more input follows; a last full frame is
+                ' sent below.
+                If cont >= 32 And Len(txtTx.Text) > If(bModeHex, 1, 0) Then
 
                     ' The active bus is found from the tab caption, so the tab texts SCI, SPI and
                     ' I2C must not change. Any other caption sends nothing.
@@ -143,9 +147,9 @@ Public Class bridges
                         bRetVal = fnI2cSendData(baWinusb_buffer_out32, 32)
 
                     End If
-                    txtRx.SelectedText = "Apples "
-                    txtRx.SelectedText = txtRx.Text & vbCrLf & "[Tx: " & aux & " ]"
-                    cont = 0
+                    txtRx.Text = txtRx.Text & vbCrLf & "[Tx: " & aux & " ]"
+                    aux = ""
+                    cont = 1
                 End If
 
 
@@ -510,7 +514,7 @@ Public Class bridges
 
     Private Sub txtSPIBaudrate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSPIBaudrate.TextChanged
 
-        If (Val(txtSPIBaudrate.Text) > 8000000) Then
+        If (Val(txtSPIBaudrate.Text) > 12000000) Then
             MsgBox("SPI Baudrate maximum is 12000000((Mbs)")
             txtSPIBaudrate.Text = 12000000
 
@@ -533,7 +537,8 @@ Public Class bridges
         iMaxBR = 0
 
         ' ulbr is the clock divisor wanted. For example, 1,000,000 BPS gives 24, which matches iSS
-        ' 2 and iBR 2, since 3 * 2^3 = 24.
+        ' 2 and iBR 2, since 3 * 2^3 = 24. An empty or non-positive rate has no divisor.
+        If lBaudrate <= 0 Then Exit Sub
         ulbr = ulModClock / lBaudrate
 
         bResultadoError = False
@@ -831,8 +836,8 @@ Public Class bridges
                 ulBaudRate = 19200
             Case 5  ' 38400 BPS
                 ulBaudRate = 38400
-            Case 6  ' 56600 BPS
-                ulBaudRate = 56600
+            Case 6  ' 57600 BPS
+                ulBaudRate = 57600
             Case 7  ' 115200 BPS
                 ulBaudRate = 115200
         End Select

@@ -86,6 +86,7 @@ Public Class BridgesTests
     <Theory>
     <InlineData(0, True, "01 02 0A", "[Tx: 01 02 0A  ]", "RX: 01 02 0A 00 ", 5)>
     <InlineData(0, False, "1 2 10", "[Tx: 1 2 10  ]", "RX:  1  2  10  0 ", 5)>
+    <InlineData(0, False, "1 2 3", "[Tx: 1 2 3  ]", "RX:  1  2  3  0 ", 5)>
     <InlineData(1, True, "01 02 0A", "[Tx: 01 02 0A  ]", "RX: 01 02 0A 00 ", 3)>
     <InlineData(2, True, "01 02 0A", "[Tx: 01 02 0A  ]", "RX: 01 02 0A 00 ", 4)>
     Public Sub SentBytesComeBackOnTheSelectedBus(ByVal tab As Integer, ByVal hex As Boolean, ByVal typed As String, ByVal sent As String, ByVal received As String, ByVal bus As Byte)
@@ -101,6 +102,18 @@ Public Class BridgesTests
                    Assert.Contains(sent, Ui.Do(Function() screen.txtRx.Text))
                    Assert.True(Ui.WaitFor(Function() screen.txtRx.Text.Contains(received)))
                    Assert.Equal(typed, Ui.Do(Function() screen.txtTx.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALongLineGoesOutIn31ByteFrames()
+        Ui.Run(Sub()
+                   Dim screen As bridges = Open()
+                   Dim bytes As IEnumerable(Of String) = Enumerable.Range(1, 35).Select(Function(b) b.ToString("X2"))
+                   Ui.Do(Sub() screen.txtTx.Text = String.Join(" ", bytes))
+                   Ui.TypeEnter(screen.txtTx)
+                   Assert.StartsWith(vbCrLf & "[Tx: " & String.Join(" ", bytes.Take(31)) & "  ]" & vbCrLf & "[Tx: 20 21 22 23  ]", Ui.Do(Function() screen.txtRx.Text))
+                   Assert.True(Ui.WaitFor(Function() screen.txtRx.Text.Contains("RX: 20 21 22 23 00 ")))
                End Sub)
     End Sub
 
