@@ -66,6 +66,8 @@ Public Class Sniffer
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Nothing is drawn until a file with records has been loaded.
+        If totalreg = 0 Then Exit Sub
         ' CreateGraphics output is not retained, so anything that repaints the group box erases
         ' the waveform.
         Dim gRaph2 As Graphics = GroupBox1.CreateGraphics()
@@ -83,7 +85,7 @@ Public Class Sniffer
         ancho = GroupBox1.Size.Width
         alto = GroupBox1.Size.Height
         ' This maps time 0 to the last tick across the box width. For example, 697 px / 2000 gives
-        ' about 0.35 px per unit. With no records loaded, index -1 throws here.
+        ' about 0.35 px per unit.
         variancho = (ancho / datotick(totalreg - 1))
         scalaori = variancho
         xlinori = 0
@@ -91,12 +93,12 @@ Public Class Sniffer
         xliend = 0
         ylinfinal = 0
         For vari = 0 To totalreg - 1 Step 1
-            If vari > 1 Then
+            If vari > 0 Then
                 ' The smallest gap between consecutive ticks is kept, and Label1's text is where
-                ' it is stored.
+                ' it is stored, written as Val reads it back in any culture.
                 If vardt > (datotick(vari) - datotick(vari - 1)) Then
                     vardt = datotick(vari) - datotick(vari - 1)
-                    Label1.Text = vardt.ToString
+                    Label1.Text = vardt.ToString(Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
             xliend = datotick(vari) * variancho
@@ -234,6 +236,7 @@ Public Class Sniffer
             ' Abs makes the reading independent of drag direction: ticks 2000 and 5000 show "3ms".
             lbltime.Text = CStr(Math.Abs(datotick(elementozoom1) - datotick(elementozoom2)) / 1000) + "ms"
         End If
+        gRaph.Dispose()
     End Sub
 
     Private Sub GroupBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GroupBox1.MouseUp
@@ -252,8 +255,9 @@ Public Class Sniffer
                 vari = totalreg + 10
             End If
         Next
-        ' zoomaply reflects the band at the last move, not the band where the drag began.
-        If zoomaply Then
+        ' zoomaply reflects the band at the last move, not the band where the drag began. A click
+        ' with no span between its two edges has nothing to zoom into.
+        If zoomaply And datotick(elementozoom1) <> datotick(elementozoom2) Then
             subgraficar(elementozoom1, elementozoom2)
         End If
     End Sub
@@ -292,10 +296,10 @@ Public Class Sniffer
         ylinfinal = 0
         vardt = 1000000
         For vari = elemento1 To elemento2 Step 1
-            If vari > 1 Then
+            If vari > 0 Then
                 If vardt > (datotick(vari) - datotick(vari - 1)) Then
                     vardt = datotick(vari) - datotick(vari - 1)
-                    Label1.Text = vardt.ToString
+                    Label1.Text = vardt.ToString(Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
             ' x is measured from elemento1's tick. For ticks 2000 to 5000 across 697 px, tick 3500
@@ -325,6 +329,7 @@ Public Class Sniffer
     ''' erase their overlays.
     ''' </summary>
     Private Sub subprigraf()
+        If totalreg = 0 Then Exit Sub
         Dim gRaph2 As Graphics = GroupBox1.CreateGraphics()
         gRaph2.Clear(Color.Black)
         Dim vari As Integer
@@ -346,10 +351,10 @@ Public Class Sniffer
         xliend = 0
         ylinfinal = 0
         For vari = 0 To totalreg - 1 Step 1
-            If vari > 1 Then
+            If vari > 0 Then
                 If vardt > (datotick(vari) - datotick(vari - 1)) Then
                     vardt = datotick(vari) - datotick(vari - 1)
-                    Label1.Text = vardt.ToString
+                    Label1.Text = vardt.ToString(Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
             xliend = datotick(vari) * variancho
@@ -360,11 +365,12 @@ Public Class Sniffer
             ylininico = varialto
         Next
         Label1.Text = CStr(1 / (Val(Label1.Text) / 1000000))
+        gRaph2.Dispose()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         subprigraf()
-        GroupBox1.Cursor = New Cursor("C:\magglass.cur")
+        GroupBox1.Cursor = New Cursor(My.Application.Info.DirectoryPath + "\pictures\botones\magglass.cur")
         zoomaply = True
         meassureaply = False
         Dim myPen As New Pen(Color.Green)
@@ -375,7 +381,7 @@ Public Class Sniffer
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         subprigraf()
-        GroupBox1.Cursor = New Cursor("C:\regle2.cur")
+        GroupBox1.Cursor = New Cursor(My.Application.Info.DirectoryPath + "\pictures\botones\regle2.cur")
         meassureaply = True
         zoomaply = False
         Dim myPen As New Pen(Color.Green)
