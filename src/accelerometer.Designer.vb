@@ -305,6 +305,7 @@ Partial Class accelerometer
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
+        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.LineShape1, Me.LineShape24, Me.LineShape22, Me.LineShape20, Me.LineShape16, Me.LineShape14, Me.LineShape23, Me.LineShape21, Me.LineShape19, Me.LineShape17, Me.LineShape13, Me.LineShape12, Me.LineShape11, Me.LineShape10, Me.LineShape8})
         Me.ShapeContainer1.Size = New System.Drawing.Size(350, 202)
         Me.ShapeContainer1.TabIndex = 0
         Me.ShapeContainer1.TabStop = False

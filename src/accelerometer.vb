@@ -188,20 +188,20 @@ Public Class accelerometer
                 ' GDI Y grows downward, so the value is subtracted from the height to make larger
                 ' readings plot higher.
                 graficar.DrawLine(System.Drawing.Pens.Red, xini, yini, xfin, GroupBox4.Height - aiADCChannel0(elindice))
-                ' The bar width is rebuilt from the scaled pixel value against the bar's starting
+                ' The bar width is the reading's share of full scale (255) times the bar's starting
                 ' width.
-                yBar.Width = aiADCChannel0(elindice) / 255 * yBarMax
+                yBar.Width = iY / 255 * yBarMax
 
                 iX = (baWinusb_buffer_in32(4) * 256) + baWinusb_buffer_in32(5)
                 aiADCChannel1(elindice) = ((baWinusb_buffer_in32(4) * 256) + baWinusb_buffer_in32(5)) * GroupBox4.Height / 255
                 graficar.DrawLine(System.Drawing.Pens.Green, xini1, yini1, xfin1, GroupBox4.Height - aiADCChannel1(elindice))
-                xBar.Width = aiADCChannel1(elindice) / 255 * xBarMax
+                xBar.Width = iX / 255 * xBarMax
 
 
                 iZ = (baWinusb_buffer_in32(2) * 256) + baWinusb_buffer_in32(3)
                 aiADCChannel2(elindice) = ((baWinusb_buffer_in32(2) * 256) + baWinusb_buffer_in32(3)) * GroupBox4.Height / 255
                 graficar.DrawLine(System.Drawing.Pens.Blue, xini2, yini2, xfin2, GroupBox4.Height - aiADCChannel2(elindice))
-                zBar.Width = aiADCChannel2(elindice) / 255 * zBarMax
+                zBar.Width = iZ / 255 * zBarMax
 
                 Dim promx As Integer
                 Dim i As Integer
@@ -287,9 +287,11 @@ Public Class accelerometer
 
 
     Private Sub subJM60Disconnected()
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
     Private Sub subJM60Connected()
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
     Private Sub subConfigure()
@@ -472,6 +474,7 @@ Public Class accelerometer
             datalogger_working = True
 
             bootloader_working = False
+            bridge_working = False
 
 
             bValue = 1
