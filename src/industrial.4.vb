@@ -8,7 +8,7 @@ Partial Public Class industrial
         ' Exports to Microsoft Excel
         Dim currentculture As Globalization.CultureInfo
         currentculture = System.Threading.Thread.CurrentThread.CurrentCulture
-        ' The culture is switched before any cell is written and switched back on the success path
+        ' The culture is switched before any cell is written and switched back on both paths
         ' below.
         System.Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US") ' Setting current Culture US to avoid separator list problems
 
@@ -114,6 +114,7 @@ Partial Public Class industrial
 
             System.Threading.Thread.CurrentThread.CurrentCulture = currentculture
         Catch ex As Exception
+            System.Threading.Thread.CurrentThread.CurrentCulture = currentculture
             MsgBox("ERROR: Cannot Start Excel (Works only with excel 2003 or later)")
         End Try
     End Sub
@@ -125,8 +126,9 @@ Partial Public Class industrial
         dElapsed = dNow - dtSartCapture
         Dim fileName As String
         Try
-            ' The path is fixed and File.Create overwrites any earlier export at this path.
-            fileName = "c:\JM60_data.txt"
+            ' The file goes to the user's documents folder, which a user without admin rights can
+            ' write, and File.Create overwrites any earlier export at this path.
+            fileName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\JM60_data.txt"
             mFile = File.Create(fileName)
             ' The file is UTF-8 with tab-separated values and CRLF line ends.
             mStreamWriter = New StreamWriter(mFile, System.Text.Encoding.UTF8)
@@ -197,7 +199,7 @@ Partial Public Class industrial
             ' The connection-check timer is off while the message box is open, so its tick cannot
             ' run behind the modal box.
             Timer_chkJM60.Enabled = False
-            MsgBox("Your data were saved, please export to excel manually, the file is in 'c:\JM60_data.txt'")
+            MsgBox("Your data were saved, please export to excel manually, the file is in '" & fileName & "'")
             Timer_chkJM60.Enabled = True
 
             Exit Sub
@@ -479,12 +481,13 @@ Partial Public Class industrial
         subPut_Help_control(txtFreq, "Write a Buzzer Frequency value (Interval 1-10000 Hz)", e.X + 10, e.Y)
     End Sub
     Private Sub txtFreq_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFreq.TextChanged
-        ' Only the upper limit is enforced here. The lower end of the range in the help text is
-        ' not checked.
+        ' The upper limit is enforced here, and a negative value, which no byte sent to the board
+        ' can hold, becomes 0. The lower end of the range in the help text is not checked.
         If Val(txtFreq.Text) > 10000 Then
             MsgBox("Max Freq=10000 Hz")
             txtFreq.Text = "10000"
         End If
+        If Val(txtFreq.Text) < 0 Then txtFreq.Text = "0"
     End Sub
     Private Sub txtPWM_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtPWM.MouseMove
         subPut_Help_control(txtPWM, "Write a Buzzer PWM value (Interval 0-100)", e.X + 10, e.Y)
@@ -494,6 +497,7 @@ Partial Public Class industrial
             MsgBox("Max PWM = 100 Hz")
             txtPWM.Text = "100"
         End If
+        If Val(txtPWM.Text) < 0 Then txtPWM.Text = "0"
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
@@ -635,9 +639,10 @@ Partial Public Class industrial
         bJM60_Working = fnWinusb_OpenConfig_DeviceD()
 
         If bJM60_Working = True Then  ' Succeeded The conexion  of the device with Ddata_logger frimware
-            ' When the datalogger opens, the bootloader flag is cleared.
+            ' When the datalogger opens, the bootloader and bridges flags are cleared.
             datalogger_working = True
             bootloader_working = False
+            bridge_working = False
             lgResult = 1
             Timer_openUSB.Enabled = False
             Timer_chkJM60.Enabled = True
@@ -659,6 +664,7 @@ Partial Public Class industrial
     ' When is discovered that there is not a connected JM60 datalogger the icon of disconnection is drawn
     Private Sub subJM60Disconnected()
 
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 

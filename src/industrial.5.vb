@@ -23,6 +23,7 @@ Partial Public Class industrial
     ''' </summary>
     Private Sub subJM60Connected()
         'Connected Green USB button
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & (("/pictures/botones/greenicon.jpg")))
     End Sub
 

@@ -122,6 +122,10 @@ Public Class IndustrialTests
                    Assert.True(Logged("buzzer start: frequency / 100 = 20, PWM 30"))
                    Ui.Click(screen.btbBuzzerStop)
                    Assert.True(Logged("buzzer stop"))
+                   ' A negative PWM, which no byte holds, is taken as 0.
+                   Ui.Do(Sub() screen.txtPWM.Text = "-5")
+                   Ui.Click(screen.btnBuzzerStart)
+                   Assert.True(Logged("buzzer start: frequency / 100 = 20, PWM 0"))
                End Sub)
     End Sub
 
