@@ -4,11 +4,13 @@ Public Class Form1
 
 
     Private Sub subJM60Connected()
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
 
     Private Sub subJM60Disconnected()
 
+        If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
         picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/redicon.jpg")
     End Sub
 
@@ -207,6 +209,7 @@ Public Class Form1
         End If
         If bootloader_working = True Then
             datalogger_working = False 'ensure that datalogger are disable
+            bridge_working = False 'ensure that bridges are disabled
             bJM60_Working = True
             ss.X = 653
             txtUsbSt.Location = ss
@@ -225,9 +228,10 @@ Public Class Form1
         End If
 
         If datalogger_working = True Then
-            ' Clears a bootloader flag possibly left from an earlier tick, so the status text in
-            ' Timer_chkJM60_Tick matches the firmware actually found.
+            ' Clears a bootloader or bridges flag possibly left from an earlier tick, so the status
+            ' text in Timer_chkJM60_Tick matches the firmware actually found.
             bootloader_working = False 'ensure that bootloader is disabled
+            bridge_working = False 'ensure that bridges are disabled
             bJM60_Working = True
 
             ss.X = 630
@@ -337,6 +341,7 @@ Public Class Form1
             System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
         Catch
+            System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
             MsgBox("Cannot Start Excel", MsgBoxStyle.OkOnly, Nothing)
         End Try
 

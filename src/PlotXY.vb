@@ -109,10 +109,12 @@ Public Class plotxy
                     coy = tamy - coy
                     ' Values above the top are pinned to the top edge.
                     If coy < 0 Then coy = 1
+                    ' In both directions oldx is the distance already plotted, so the trace wraps
+                    ' when it reaches the far edge.
                     If bPlotRightToLeft = False Then
                         If oldx >= tamx Then oldx = 0 : cuadricula()
                     Else
-                        If oldx <= 0 Then cuadricula()
+                        If oldx >= tamx Then oldx = 0 : cuadricula()
                     End If
                     If bPlotRightToLeft = False Then
                         cox = CInt(oldx + scalex)
@@ -122,7 +124,7 @@ Public Class plotxy
                         cox = CInt(tamx - (oldx + scalex))
                     End If
 
-                    graficar.DrawLine(PensUsed(channels(B)), oldx, oldyM(B), cox, coy)
+                    graficar.DrawLine(PensUsed(channels(B)), If(bPlotRightToLeft, tamx - oldx, oldx), oldyM(B), cox, coy)
                     oldyM(B) = coy
                 Next B
                 ' X advances once per reading, after every channel has drawn its segment to the

@@ -186,7 +186,7 @@ salida:
         Dim bReturn As Boolean
         If bDebugMode Then Return True
         bWrite_Good = False
-        bReturn = usb_WritePipe(sWinusb_ep2.PipeId, Buffer, BufferLength, iActual)
+        bReturn = usb_WritePipe(sWinusb_ep1.PipeId, Buffer, BufferLength, iActual)
         If iActual = BufferLength Then Return True
         Return False
     End Function
@@ -204,7 +204,7 @@ salida:
         Dim bReturn As Boolean
         If bDebugMode Then Return True
         bWrite_Good = False
-        bReturn = usb_WritePipe(sWinusb_ep2.PipeId, Buffer, BufferLength, iActual)
+        bReturn = usb_WritePipe(sWinusb_ep3.PipeId, Buffer, BufferLength, iActual)
         If iActual = BufferLength Then Return True
         Return False
     End Function

@@ -56,6 +56,10 @@ Public Class BootloaderTests
                              Dim again As New Bootloader()
                              again.Show()
                              Assert.Equal(expected, again.comboLastfile.Items.Cast(Of String)())
+                             ' An entry whose file has gone since is not taken.
+                             IO.File.Delete(files(5))
+                             SelectRecent(again, files(5))
+                             Assert.DoesNotContain("File Selected", again.rtextboxStatus.Text)
                          End Sub)
                End Sub)
     End Sub

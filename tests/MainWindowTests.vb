@@ -17,6 +17,23 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ABoardBackInAnotherFirmwareIsReportedAsIt()
+        Ui.Run(Sub()
+                   Ui.Board("bridges")
+                   Dim main As Form1 = Ui.MainWindow()
+                   Assert.True(Ui.WaitFor(Function() main.txtUsbSt.Text = "JM60 has bridges Application"))
+                   ' Unplugged, then plugged in again in bootloader mode.
+                   Ui.Do(Sub()
+                             usb_Free()
+                             Environment.SetEnvironmentVariable("JM60_FIRMWARE", "bootloader")
+                         End Sub)
+                   Assert.True(Ui.WaitFor(Function() bootloader_working))
+                   Ui.Pause(1200)
+                   Assert.Equal("JM60 is in Bootloader Mode", Ui.Do(Function() main.txtUsbSt.Text))
+               End Sub)
+    End Sub
+
     <Theory>
     <InlineData("bootloader", "btnErase", "Bootloader")>
     <InlineData("datalogger", "Button6", "industrial")>
