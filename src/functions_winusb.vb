@@ -72,10 +72,10 @@ Module functions_winusb
             b_retorno = fnWinusb_QueryPipe(0, 3, sWinusb_ep3)
             ' ep0 gets a policy value of 1000 and the other pipes 10, so transfers on the other
             ' pipes give up much sooner.
-            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, 3, 4, 1000)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep1.PipeId, 3, 4, 10)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep2.PipeId, 3, 4, 10)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep3.PipeId, 3, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 1000)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep1.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep2.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep3.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
             b_opened = True
         End If
 
@@ -111,10 +111,10 @@ salida:
             b_retorno = fnWinusb_QueryPipe(0, 1, sWinusb_ep1)
             b_retorno = fnWinusb_QueryPipe(0, 2, sWinusb_ep2)
             b_retorno = fnWinusb_QueryPipe(0, 3, sWinusb_ep3)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, 3, 4, 1000)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep1.PipeId, 3, 4, 10)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep2.PipeId, 3, 4, 10)
-            b_retorno = usb_SetPipePolicy(sWinusb_ep3.PipeId, 3, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 1000)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep1.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep2.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep3.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 10)
             b_opened = True
         End If
 
@@ -155,7 +155,7 @@ salida:
             b_retorno = fnWinusb_QueryPipe(0, 3, sWinusb_ep3)
             ' Only ep0 gets a pipe policy in this mode; the other pipes keep whatever policy they
             ' already have.
-            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, 3, 4, 1000)
+            b_retorno = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, 1000)
             b_opened = True
         End If
 

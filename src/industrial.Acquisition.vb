@@ -176,7 +176,7 @@ Partial Public Class industrial
         ' Up to five attempts are made. The error box appears only if all five fail. subADC_Stop
         ' does nothing while datalogger_working is False.
         For i = 1 To 5
-            bRetVal1 = fnADC(3)
+            bRetVal1 = fnADC(ADC.Stop_ADC)
             If bRetVal1 = True Then Exit For
 
         Next
@@ -189,7 +189,7 @@ Partial Public Class industrial
         Dim i As Integer
         bADCConfig = False
         For i = 1 To 5
-            bRetVal1 = fnADC(0)
+            bRetVal1 = fnADC(ADC.Config_ADC)
             If bRetVal1 = True Then Exit For
 
         Next
@@ -208,7 +208,7 @@ Partial Public Class industrial
             bADC_started = True
             bgADC_started = True
             For i = 1 To 5
-                bRetVal1 = fnADC(2)
+                bRetVal1 = fnADC(ADC.Start_ADC)
                 If bRetVal1 = True Then Exit For
 
             Next

@@ -647,10 +647,10 @@ Partial Public Class industrial
             Timer_openUSB.Enabled = False
             Timer_chkJM60.Enabled = True
             ' This configures the transfer timeout of the pipes
-            bsucces = usb_SetPipePolicy(sWinusb_ep0.PipeId, 3, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep1.PipeId, 3, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep2.PipeId, 3, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep3.PipeId, 3, 4, lgResult)
+            bsucces = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
+            bsucces = usb_SetPipePolicy(sWinusb_ep1.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
+            bsucces = usb_SetPipePolicy(sWinusb_ep2.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
+            bsucces = usb_SetPipePolicy(sWinusb_ep3.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
 
             Timer_poleo.Enabled = True
             subJM60Connected()
