@@ -831,9 +831,6 @@ Public Class Bootloader
 
             If Not bBlankCheck_Enabled1 Then
                 For i = 0 To iLen - 1
-                    Dim strTest As String
-                    strTest = Mid(strProg, i * 2 + 11, 2)
-                    baData(i) = Val("&H" & strTest)
                     baData(i) = Val("&h" & Mid(strProg, i * 2 + 11, 2))
                 Next i
             End If
@@ -975,7 +972,6 @@ Public Class Bootloader
         Dim kkCmd As Byte
         Dim kkk As UInt16
         Dim lineas As Integer
-        Dim iSuccess As Integer
         Dim strStatus As String
         Dim errorMass As Boolean
 
@@ -1000,14 +996,11 @@ Public Class Bootloader
             lineas = 0
 
             ReDim baData(7)
-            iSuccess = 0
             If (iDirIni / 64000 * 10) >= 60 Then
                 errorMass = True
             End If
             Do While Not bRead And lineas < 3
                 Application.DoEvents()
-                Dim strActualizacion As String
-                strActualizacion = "S:" & Str(iSuccess) & "  Dir ini: " & Hex(iDirActual) & "  Dir Fin: " & Hex(iDirFin)
                 rtextboxStatus.Text = strStatus & "0x" & Hex(iDirActual)
                 ' The end address goes as the value and the start as the index, with no data
                 ' stage.
@@ -1022,7 +1015,6 @@ Public Class Bootloader
                         If (bReadIn = True) And (baData(0) = 1) Then
                             bRead = True
                             kkk = 0
-                            iSuccess = iSuccess + 1
                         End If
                         kkk = kkk + 1
                     End While

@@ -80,10 +80,9 @@ Public Class Form1
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
 
-        Dim sdd As Boolean
         ' The device is only freed when a probe has opened it.
         If (bJM60_Working = True) Then
-            sdd = usb_Free()
+            usb_Free()
 
             bJM60_Working = False
         End If

@@ -24,7 +24,7 @@ Partial Public Class industrial
     Private Sub subJM60Connected()
         'Connected Green USB button
         If picUSB.Image IsNot Nothing Then picUSB.Image.Dispose()
-        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & (("/pictures/botones/greenicon.jpg")))
+        picUSB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/pictures/botones/greenicon.jpg")
     End Sub
 
     Private Sub picUSB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picUSB.Click

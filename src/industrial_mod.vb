@@ -31,12 +31,10 @@ Module industrial_mod
             iRetries += 1
         Loop
         ' Datos leídos en baWinusb_buffer_in(2)
-        Dim _fnSetLeds As Boolean = False
         ' The board acknowledges with 255 in the third byte.
         If bRead_Good And baWinusb_buffer_in(2) = 255 Then
-            _fnSetLeds = True
+            fnSetLeds = True
         End If
-        fnSetLeds = _fnSetLeds
 
     End Function
     Public Function fnReadPB() As Integer
@@ -75,11 +73,9 @@ Module industrial_mod
             iRetries += 1
         Loop
         ' Datos leídos en baWinusb_buffer_in32
-        Dim _fnADC_Read As Boolean = False
         If bRead_Good Then
-            _fnADC_Read = True
+            fnADC_Read = True
         End If
-        fnADC_Read = _fnADC_Read
     End Function
 
 
@@ -115,11 +111,9 @@ Module industrial_mod
             iRetries += 1
         Loop
         ' Datos leídos en baWinusb_buffer_in(2)
-        Dim _fnADC As Boolean = False
         If bRead_Good And baWinusb_buffer_in(2) = 255 Then
-            _fnADC = True
+            fnADC = True
         End If
-        fnADC = _fnADC
 
     End Function
     Public Function fnBuzzerConfig(ByVal iFreq As Integer, ByVal bPWM As Byte) As Boolean
