@@ -240,7 +240,7 @@ Public Class Bootloader
     Private Sub picButOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenfile.Click
+    Private Sub btnOpenfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenfile.Click
         If Not bInProcess Then
             bInProcess = True
             subOpenFile()
@@ -312,7 +312,7 @@ Public Class Bootloader
         End Using
     End Sub
 
-    Private Sub Button7_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOpenfile.MouseMove
+    Private Sub btnOpenfile_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOpenfile.MouseMove
         subPut_Help_control(btnOpenfile, "Select .S19 File", e.X, e.Y)
     End Sub
 
@@ -320,7 +320,7 @@ Public Class Bootloader
         txtHelp.Visible = False
     End Sub
 
-    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
+    Private Sub btnExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
         Dim bFileEnabled As Boolean = False
         ' A file is needed unless only erase and/or blank check are selected.
         If (bErase_Enabled Or bBlankCheck_Enabled) And Not bProgram_Enabled And Not bVerify_Enabled And Not bChecksum_Enabled Then 'Verifica si el archivo es necesario
@@ -499,7 +499,7 @@ Public Class Bootloader
 
     End Sub
 
-    Private Sub Button5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnExecute.MouseMove
+    Private Sub btnExecute_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnExecute.MouseMove
         subPut_Help_control(btnExecute, "Execute selected Commands (Erase, Blanck Check, Program, Verify, Checksum)", e.X, e.Y)
     End Sub
 
@@ -1127,7 +1127,7 @@ Public Class Bootloader
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErase.Click
+    Private Sub btnErase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErase.Click
         If Not bInProcess Then
             bInProcess = True
             subClearSt()
@@ -1137,11 +1137,11 @@ Public Class Bootloader
         End If
     End Sub
 
-    Private Sub Button2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnErase.MouseMove
+    Private Sub btnErase_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnErase.MouseMove
         subPut_Help_control(btnErase, "Click to Erase Memory", e.X, e.Y)
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlank.Click
+    Private Sub btnBlank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlank.Click
         If Not bInProcess Then
             bInProcess = True
             subClearSt()
@@ -1151,11 +1151,11 @@ Public Class Bootloader
         End If
     End Sub
 
-    Private Sub Button4_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnBlank.MouseMove
+    Private Sub btnBlank_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnBlank.MouseMove
         subPut_Help_control(btnBlank, "Click to Verify that Flash Memory is Blank", e.X, e.Y)
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgram.Click
+    Private Sub btnProgram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgram.Click
         If Not bInProcess Then
             bInProcess = True
             subClearProgress()
@@ -1165,11 +1165,11 @@ Public Class Bootloader
         End If
     End Sub
 
-    Private Sub Button8_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnProgram.MouseMove
+    Private Sub btnProgram_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnProgram.MouseMove
         subPut_Help_control(btnProgram, "Click to Download the .S19 data to the MCU", e.X, e.Y)
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerify.Click
+    Private Sub btnVerify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerify.Click
         If Not bInProcess Then
             bInProcess = True
             subClearProgress()
@@ -1179,11 +1179,11 @@ Public Class Bootloader
         End If
     End Sub
 
-    Private Sub Button9_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnVerify.MouseMove
+    Private Sub btnVerify_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnVerify.MouseMove
         subPut_Help_control(btnVerify, "Click to Verify that the .S19 data is the same that the MCU has", e.X, e.Y)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChecksum.Click
+    Private Sub btnChecksum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChecksum.Click
         If Not bInProcess Then
             bInProcess = True
             subClearProgress()
@@ -1193,11 +1193,11 @@ Public Class Bootloader
         End If
     End Sub
 
-    Private Sub Button10_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChecksum.MouseMove
+    Private Sub btnChecksum_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChecksum.MouseMove
         subPut_Help_control(btnChecksum, "Click to Verify that the Checksum of the .S19 file is the same that the MCU has", e.X, e.Y)
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAuto.Click
+    Private Sub btnAuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAuto.Click
         If boolFileGood Then
             If Not bInProcess Then
                 bInProcess = True
@@ -1273,7 +1273,7 @@ Public Class Bootloader
 
     End Sub
 
-    Private Sub Button11_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAuto.MouseMove
+    Private Sub btnAuto_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAuto.MouseMove
         subPut_Help_control(btnAuto, "Click to Execute all Commands (Erase, Blank check, Program, Verify, Checksum)", e.X, e.Y)
     End Sub
 

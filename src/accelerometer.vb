@@ -272,7 +272,7 @@ Public Class accelerometer
 
     End Sub
 
-    Private Sub Industrial_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub accelerometer_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
 
         Timer1.Enabled = False
