@@ -768,15 +768,15 @@ Public Class Bootloader
         Dim iCont As Integer
         Dim iPos As Integer
         Dim iDirBlank As Integer
-        Dim iTimeout As UInt16
+        Dim iEndAdd As UInt16
         Dim bExit As Boolean
         Dim bCont As Boolean = False
-        Dim kk As Byte
-        Dim lineas As Integer
+        Dim byStatusCmd As Byte
+        Dim iAttempts As Integer
         Dim bReturn As Boolean
         Dim strStatus As String
 
-        Dim kkk As Integer
+        Dim iPolls As Integer
 
         If bBlankCheck_Enabled1 Then
             txtpaso.Clear()
@@ -785,7 +785,7 @@ Public Class Bootloader
             lineag = &H1C53
         End If
 
-        kkk = 0
+        iPolls = 0
 
         ' Status text is captured once so each line can show its current address without piling
         ' up.
@@ -809,16 +809,15 @@ Public Class Bootloader
                 iLongAdd = Val("&h" & Mid(strProg, 3, 2)) * 256
                 iLongAdd = iLongAdd + Val("&h" & Mid(strProg, 5, 2))
 
-                ' iTimeout holds the end address from chars 7-10 and is sent as the third transfer
-                ' argument.
-                iTimeout = Val("&h" & Mid(strProg, 7, 2)) * 256
-                iTimeout = iTimeout + Val("&h" & Mid(strProg, 9, 2))
+                ' The end address, chars 7-10, is sent as the third transfer argument.
+                iEndAdd = Val("&h" & Mid(strProg, 7, 2)) * 256
+                iEndAdd = iEndAdd + Val("&h" & Mid(strProg, 9, 2))
             Else
                 ' In this branch no file is read. Lines are built here as 8-byte ranges from
                 ' &H1960 upward, e.g. &H1960-&H1967, then &H1968-&H196F.
                 iLen = 8
                 iLongAdd = iDirBlank
-                iTimeout = iDirBlank + 7
+                iEndAdd = iDirBlank + 7
                 iDirBlank = iDirBlank + 8
             End If
 
@@ -834,12 +833,12 @@ Public Class Bootloader
                     baData(i) = Val("&h" & Mid(strProg, i * 2 + 11, 2))
                 Next i
             End If
-            kk = &H8F
+            byStatusCmd = &H8F
             bReturn = False
-            lineas = 0
+            iAttempts = 0
 
             ' Up to three send attempts per line.
-            Do While Not bReturn And lineas < 3
+            Do While Not bReturn And iAttempts < 3
                 Application.DoEvents()
 
                 If iLen < 8 Then
@@ -860,15 +859,15 @@ Public Class Bootloader
 
                 rtextboxStatus.Text = strStatus & "0x" & Hex(iLongAdd)
 
-                If fnWinusb_ControlOut(iComando, iLongAdd, iTimeout, iLen, baData) Then
+                If fnWinusb_ControlOut(iComando, iLongAdd, iEndAdd, iLen, baData) Then
                     ' Polls status with request &H8F into its own buffer, so baData still holds the
                     ' line for a retry. A reply of 1 acknowledges the line. 255 ends the whole run
                     ' at once with False. Anything else waits and polls again, up to 20 polls on
                     ' each attempt.
-                    kkk = 0
-                    While kkk < 20 And Not bReturn
+                    iPolls = 0
+                    While iPolls < 20 And Not bReturn
                         Application.DoEvents()
-                        bRead = fnWinusb_ControlIn(kk, 0, 0, 1, baStatus)
+                        bRead = fnWinusb_ControlIn(byStatusCmd, 0, 0, 1, baStatus)
                         If bDebugMode Then
                             ' Debug mode forces an acknowledgement so the flow runs without a
                             ' board.
@@ -876,7 +875,7 @@ Public Class Bootloader
                         End If
                         If (bRead = True) And (baStatus(0) = 1) Then
                             bReturn = True
-                            kkk = 0
+                            iPolls = 0
                         Else
                             subPause(1)
                             bReturn = False
@@ -886,23 +885,23 @@ Public Class Bootloader
                             bCont = False
                             Return bCont
                         End If
-                        kkk += 1
+                        iPolls += 1
                     End While
 
-                    If kkk >= 20 Then
+                    If iPolls >= 20 Then
                         subAddStatus("Timeout.")
                     End If
                 Else
                     bRead = False
                 End If
-                lineas += 1
-                If lineas >= 2 Then
+                iAttempts += 1
+                If iAttempts >= 2 Then
                     bRead = True
                 End If
             Loop
             ' After three failed attempts the line is dropped without advancing progress, and the
             ' loop goes on to the next line.
-            If lineas >= 3 Then
+            If iAttempts >= 3 Then
                 Timer_blinkProgressBar.Enabled = False
             Else
                 iCont += 1
@@ -968,10 +967,10 @@ Public Class Bootloader
         Dim iDirIni As Integer
         Dim iDirActual As Integer
         Dim iCont As Integer
-        Dim kk As Byte
-        Dim kkCmd As Byte
-        Dim kkk As UInt16
-        Dim lineas As Integer
+        Dim byStatusCmd As Byte
+        Dim byEraseCmd As Byte
+        Dim iPolls As UInt16
+        Dim iAttempts As Integer
         Dim strStatus As String
         Dim errorMass As Boolean
 
@@ -990,42 +989,42 @@ Public Class Bootloader
             If iDirActual = 6144 Then
                 iDirActual = &H1960
             End If
-            kk = &H8F
-            kkCmd = &H82
+            byStatusCmd = &H8F
+            byEraseCmd = &H82
             bRead = False
-            lineas = 0
+            iAttempts = 0
 
             ReDim baData(7)
             If (iDirIni / 64000 * 10) >= 60 Then
                 errorMass = True
             End If
-            Do While Not bRead And lineas < 3
+            Do While Not bRead And iAttempts < 3
                 Application.DoEvents()
                 rtextboxStatus.Text = strStatus & "0x" & Hex(iDirActual)
                 ' The end address goes as the value and the start as the index, with no data
                 ' stage.
-                If fnWinusb_ControlOut(kkCmd, CType(iDirFin, UInt16), CType(iDirActual, UInt16), 0, baData) Then
-                    kkk = 0
-                    While kkk < 20 And Not bRead
+                If fnWinusb_ControlOut(byEraseCmd, CType(iDirFin, UInt16), CType(iDirActual, UInt16), 0, baData) Then
+                    iPolls = 0
+                    While iPolls < 20 And Not bRead
                         Application.DoEvents()
-                        bReadIn = fnWinusb_ControlIn(kk, 0, 0, 1, baData)
+                        bReadIn = fnWinusb_ControlIn(byStatusCmd, 0, 0, 1, baData)
                         If bDebugMode Then
                             baData(0) = 1
                         End If
                         If (bReadIn = True) And (baData(0) = 1) Then
                             bRead = True
-                            kkk = 0
+                            iPolls = 0
                         End If
-                        kkk = kkk + 1
+                        iPolls = iPolls + 1
                     End While
-                    If kkk >= 20 Then
+                    If iPolls >= 20 Then
                         subAddStatus("Timeout en Erase")
                     End If
                 Else
                 End If
-                lineas = lineas + 1
+                iAttempts = iAttempts + 1
             Loop
-            If lineas >= 3 Then
+            If iAttempts >= 3 Then
                 txtpaso.Text = ""
                 subAddStatus("Error while Erasing")
                 Timer_blinkProgressBar.Enabled = False
