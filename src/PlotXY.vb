@@ -147,30 +147,30 @@ Public Class plotxy
         Dim coy, cox As Int32
         graficar.Clear(Color.Black)
         ' TAMAÑO DE LA CUADRICULA
-        For coy = &H0 To tamx Step CInt(tamx / 7)
-            graficar.DrawLine(Pens.Gray, coy, 0, coy, tamy)
-        Next coy
+        For cox = &H0 To tamx Step CInt(tamx / 7)
+            graficar.DrawLine(Pens.Gray, cox, 0, cox, tamy)
+        Next cox
         ' x = tamx lies outside the control, so the closing line is drawn at tamx - 1.
         cox = tamx - 1
         graficar.DrawLine(Pens.Gray, cox, 0, cox, tamy)
 
-        For cox = &H0 To tamy Step CInt(tamy / 5)
-            graficar.DrawLine(Pens.DarkGray, 0, cox, tamx, cox)
-        Next cox
+        For coy = &H0 To tamy Step CInt(tamy / 5)
+            graficar.DrawLine(Pens.DarkGray, 0, coy, tamx, coy)
+        Next coy
     End Sub
     Public Sub cuadriculaClear()
         Dim coy, cox As Int32
         graficar.Clear(Color.Black)
         ' TAMAÑO DE LA CUADRICULA
-        For coy = &H0 To tamx Step CInt(tamx / 7)
-            graficar.DrawLine(Pens.Gray, coy, 0, coy, tamy)
-        Next coy
+        For cox = &H0 To tamx Step CInt(tamx / 7)
+            graficar.DrawLine(Pens.Gray, cox, 0, cox, tamy)
+        Next cox
         cox = tamx - 1
         graficar.DrawLine(Pens.Gray, cox, 0, cox, tamy)
 
-        For cox = &H0 To tamy Step CInt(tamy / 5)
-            graficar.DrawLine(Pens.DarkGray, 0, cox, tamx, cox)
-        Next cox
+        For coy = &H0 To tamy Step CInt(tamy / 5)
+            graficar.DrawLine(Pens.DarkGray, 0, coy, tamx, coy)
+        Next coy
 
         oldx = 0
         For index As Int32 = 0 To 13

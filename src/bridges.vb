@@ -82,7 +82,6 @@ Public Class bridges
         Dim cont As Byte
         Dim aux As String
         Dim strInputTx As String
-        Dim strdecimal As String
         Dim icontInputTx As Integer
         Dim sTab As String
 
@@ -157,16 +156,16 @@ Public Class bridges
 
             ' cont counts the bus code too, so "00 01 02" sends 4 bytes.
             If cont > 0 Then
-                strdecimal = TabControl1.SelectedTab.ToString
-                If strdecimal = "TabPage: {SCI}" Then
+                sTab = TabControl1.SelectedTab.ToString
+                If sTab = "TabPage: {SCI}" Then
                     baWinusb_buffer_out32(0) = 5
                     bRetVal = fnSciSendData(baWinusb_buffer_out32, cont)
 
-                ElseIf strdecimal = "TabPage: {SPI}" Then
+                ElseIf sTab = "TabPage: {SPI}" Then
                     baWinusb_buffer_out32(0) = 3
                     bRetVal = fnSpiSendData(baWinusb_buffer_out32, cont)
 
-                ElseIf strdecimal = "TabPage: {I2C}" Then
+                ElseIf sTab = "TabPage: {I2C}" Then
                     baWinusb_buffer_out32(0) = 4
                     bRetVal = fnI2cSendData(baWinusb_buffer_out32, cont)
 
