@@ -627,7 +627,7 @@ Partial Public Class industrial
 
     Private Sub Timer_openUSB_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_openUSB.Tick
         Dim bsucces As Boolean
-        Dim lgResult As Int32
+        Dim lgTimeout As Int32
 
         ' Periodically performs the search of the device when it is lost the connection and reconfigures the WinUse pipes
         If datalogger_working = True And bJM60_Working = True Then
@@ -643,14 +643,14 @@ Partial Public Class industrial
             datalogger_working = True
             bootloader_working = False
             bridge_working = False
-            lgResult = 1
+            lgTimeout = 1
             Timer_openUSB.Enabled = False
             Timer_chkJM60.Enabled = True
             ' This configures the transfer timeout of the pipes
-            bsucces = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep1.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep2.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
-            bsucces = usb_SetPipePolicy(sWinusb_ep3.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgResult)
+            bsucces = usb_SetPipePolicy(sWinusb_ep0.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgTimeout)
+            bsucces = usb_SetPipePolicy(sWinusb_ep1.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgTimeout)
+            bsucces = usb_SetPipePolicy(sWinusb_ep2.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgTimeout)
+            bsucces = usb_SetPipePolicy(sWinusb_ep3.PipeId, ePipePolicy.PIPE_TRANSFER_TIMEOUT, 4, lgTimeout)
 
             Timer_poleo.Enabled = True
             subJM60Connected()
