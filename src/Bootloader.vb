@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Threading
 Imports System.Threading.Thread
 Imports JM60GUIs.functions_winusb
-Imports System.AccessViolationException
 
 
 Public Class Bootloader
